@@ -87,11 +87,12 @@ Public Class Dialog1
                 Select Case .Name
                     Case "Placemark"
                         TextBoxTemp = .GetAttribute("id")
-                        ' A Placemark node with no id starts no new row, and City, Country, Zip
-                        ' and State are cleared there. UserText and Address are not cleared.
+                        ' A Placemark node with no id starts no new row, and UserText, City,
+                        ' Country, Zip and State are cleared there. Address is not cleared.
                         If TextBoxTemp <> String.Empty Then
                             LvItem = Me.lv1.Items.Add(TextBoxTemp)
                         Else
+                            UserText = String.Empty
                             City = String.Empty
                             Country = String.Empty
                             Zip = String.Empty
