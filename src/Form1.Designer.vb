@@ -34,6 +34,7 @@ Partial Class Form1
         'DataGridView1
         '
         Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.DataSource = Me.BindingSource1
         Me.DataGridView1.Location = New System.Drawing.Point(12, 28)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.Size = New System.Drawing.Size(760, 285)
@@ -42,7 +43,6 @@ Partial Class Form1
         'BindingSource1
         '
         Me.BindingSource1.DataSource = GetType(Global.Nüvi_Editor.Location)
-        Me.DataGridView1.DataSource = Me.BindingSource1
         '
         'BindingNavigator1
         '
