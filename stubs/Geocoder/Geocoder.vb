@@ -3,7 +3,7 @@
 ' places.csv nearest that point, nearest first.
 Module Geocoder
     Sub Main()
-        Dim Places = File.ReadAllLines(Path.Combine(AppContext.BaseDirectory, "places.csv")).Select(Function(l) l.Split(","c))
+        Dim Places = File.ReadAllLines(Path.Combine(AppContext.BaseDirectory, "places.csv")).Select(Function(l) l.Split(","c)).ToArray()
         Dim Listener As New HttpListener()
         Listener.Prefixes.Add("http://localhost:8950/")
         Listener.Start()
