@@ -132,8 +132,9 @@ Public Class Dialog1
 
     Private Sub Dialog1_Activated(ByVal sender As Object, _
                                  ByVal e As System.EventArgs) Handles Me.Activated
-        ' Activated fires whenever the dialog regains focus, so the list is rebuilt each time.
-        If blError = False Then
+        ' Activated fires whenever the dialog regains focus, so the list is filled only while it is
+        ' empty, as FormClosing leaves it; a selection survives a switch to another window and back.
+        If blError = False And lv1.Items.Count = 0 Then
             ' Disable the copy options until a point is selected.
             ckCoord.Enabled = False
             ckAddr.Enabled = False

@@ -2,7 +2,7 @@ Public Class Form1
     Private Answer As String = String.Empty
 
     ' The reader starts at the beginning of the last lookup's answer each time it is read,
-    ' because Dialog1 reads it to EOF on every Activated.
+    ' because Dialog1 reads it to EOF each time it fills its list.
     Public ReadOnly Property XmlRdr() As XmlTextReader
         Get
             Return New XmlTextReader(New StringReader(Answer))
@@ -16,6 +16,7 @@ Public Class Form1
 
     Private Sub btnLookup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLookup.Click
         Dim Loc As Location = BindingSource1.Current
+        If Loc Is Nothing Then Exit Sub
         Answer = New WebClient().DownloadString(ConfigurationManager.AppSettings("GeocoderUrl") + _
             Loc.Lat.ToString(CultureInfo.InvariantCulture) + "," + Loc.Lon.ToString(CultureInfo.InvariantCulture))
         If Dialog1.ShowDialog() = DialogResult.OK Then

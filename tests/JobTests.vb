@@ -30,6 +30,10 @@ Public Class JobTests
 
     <Fact>
     Public Sub LookupListsEveryPlacemark()
+        ' With no location in the list, Lookup does nothing.
+        Main.Show()
+        Main.BindingSource1.Clear()
+        Main.btnLookup.PerformClick()
         Dim Rows As New List(Of String())
         Lookup(48.8584, 2.2945, Sub()
                                     For Each Item As ListViewItem In Dialog.lv1.Items
@@ -57,9 +61,21 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' The user selects and ticks, switches to another window and back, and then presses OK.
     <Fact>
     Public Sub CopyAddress()
-        Dim Loc = Lookup(48.8584, 2.2945, Sub() Choose(1, Dialog.ckAddr))
+        Dim Other As New Form
+        AddHandler Other.Activated, Sub() Other.Close()
+        Dim Loc = Lookup(48.8584, 2.2945, Sub()
+                                               If Other.IsDisposed Then
+                                                   Dialog.btnOK.PerformClick()
+                                               Else
+                                                   Dialog.lv1.Items(1).Selected = True
+                                                   Dialog.ckCoord.Checked = False
+                                                   Dialog.ckAddr.Checked = True
+                                                   Other.Show()
+                                               End If
+                                           End Sub)
         Assert.Equal({"Rue de Rivoli", "Paris", "Ile-de-France", "75001", "FR"}, {Loc.Address, Loc.City, Loc.State, Loc.PostalCode, Loc.Country})
         Assert.Equal(48.8584, Loc.Lat)
     End Sub
