@@ -21,10 +21,14 @@ Public Class JobTests
     End Function
 
     ' The default instance Dialog1 keeps its boxes ticked from one lookup to the next.
-    Private Sub Choose(ByVal Row As Integer, ByVal Box As CheckBox)
+    Private Sub Pick(ByVal Row As Integer, ByVal Box As CheckBox)
         Dialog.lv1.Items(Row).Selected = True
         Dialog.ckCoord.Checked = Box Is Dialog.ckCoord
         Dialog.ckAddr.Checked = Box Is Dialog.ckAddr
+    End Sub
+
+    Private Sub Choose(ByVal Row As Integer, ByVal Box As CheckBox)
+        Pick(Row, Box)
         Dialog.btnOK.PerformClick()
     End Sub
 
@@ -70,9 +74,7 @@ Public Class JobTests
                                                If Other.IsDisposed Then
                                                    Dialog.btnOK.PerformClick()
                                                Else
-                                                   Dialog.lv1.Items(1).Selected = True
-                                                   Dialog.ckCoord.Checked = False
-                                                   Dialog.ckAddr.Checked = True
+                                                   Pick(1, Dialog.ckAddr)
                                                    Other.Show()
                                                End If
                                            End Sub)
