@@ -59,14 +59,14 @@ Public Class Dialog1
 
         Dim LvItem As New ListViewItem
 
-        Dim UserText As String = String.Empty
+        Dim Street As String = String.Empty
         Dim strArr() As String = {"", "", ""}
         Dim Country As String = String.Empty
-        Dim TextBoxTemp As String = String.Empty
+        Dim PlacemarkId As String = String.Empty
         Dim State As String = String.Empty
         Dim City As String = String.Empty
         Dim Zip As String = String.Empty
-        Dim Address As String = String.Empty
+        Dim Coordinates As String = String.Empty
 
         ' Clear removes the columns as well as the items, so the columns can be added again on
         ' each fill without being duplicated.
@@ -86,20 +86,20 @@ Public Class Dialog1
             While Not .EOF
                 Select Case .Name
                     Case "Placemark"
-                        TextBoxTemp = .GetAttribute("id")
-                        ' A Placemark node with no id starts no new row, and UserText, City,
-                        ' Country, Zip and State are cleared there. Address is not cleared.
-                        If TextBoxTemp <> String.Empty Then
-                            LvItem = Me.lv1.Items.Add(TextBoxTemp)
+                        PlacemarkId = .GetAttribute("id")
+                        ' A Placemark node with no id starts no new row, and Street, City,
+                        ' Country, Zip and State are cleared there. Coordinates is not cleared.
+                        If PlacemarkId <> String.Empty Then
+                            LvItem = Me.lv1.Items.Add(PlacemarkId)
                         Else
-                            UserText = String.Empty
+                            Street = String.Empty
                             City = String.Empty
                             Country = String.Empty
                             Zip = String.Empty
                             State = String.Empty
                         End If
                     Case "ThoroughfareName"
-                        UserText = .ReadString
+                        Street = .ReadString
                     Case "LocalityName" 'Town
                         City = .ReadString
                     Case "PostalCodeNumber"
@@ -113,11 +113,11 @@ Public Class Dialog1
                         ' joined as "lon, lat", e.g. "12.5,41.9,0" becomes "12.5, 41.9". At least
                         ' two parts are needed.
                         strArr = .ReadString.Split(",")
-                        Address = strArr(0) + ", " + strArr(1)
+                        Coordinates = strArr(0) + ", " + strArr(1)
                         ' Subitems must be added in column order, because btnOK_Click reads them
                         ' back by index 1 to 6.
-                        LvItem.SubItems.Add(Address)
-                        LvItem.SubItems.Add(UserText)
+                        LvItem.SubItems.Add(Coordinates)
+                        LvItem.SubItems.Add(Street)
                         LvItem.SubItems.Add(City)
                         LvItem.SubItems.Add(State)
                         LvItem.SubItems.Add(Zip)
